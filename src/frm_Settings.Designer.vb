@@ -95,7 +95,7 @@ Partial Class frm_Settings
         Me.cmb_Cascade_Height.Name = "cmb_Cascade_Height"
         Me.cmb_Cascade_Height.Size = New System.Drawing.Size(62, 27)
         Me.cmb_Cascade_Height.TabIndex = 1
-        Me.ToolTip1.SetToolTip(Me.cmb_Cascade_Height, "カスケード表示する際のウィンドウの幅を指定します。" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "モニター画面の高さに対する割合を指定します。")
+        Me.ToolTip1.SetToolTip(Me.cmb_Cascade_Height, "カスケード表示する際のウィンドウの高さを指定します。" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "モニター画面の高さに対する割合を指定します。")
         '
         'Label6
         '
