@@ -85,7 +85,7 @@ Public Class cls_Win32
 
     'マウスカーソルのスクリーン座標を返します。
     <DllImport("user32.dll", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)>
-    Public Shared Function GetCursorPos(ByVal lpPoint As Point) As Boolean
+    Public Shared Function GetCursorPos(ByRef lpPoint As Point) As Boolean
     End Function
 
     '指定した座標にあるウィンドウのハンドルを返します。
@@ -94,13 +94,14 @@ Public Class cls_Win32
     End Function
 
     'ウィンドウが占める、スクリーン座標での長方形を返します。
+    'Rectangle の X, Y, Width, Height には left, top, right, bottom が入ります。
     <DllImport("user32.dll", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)>
-    Public Shared Function GetWindowRect(ByVal hwnd As IntPtr, ByVal lpRect As Rectangle) As Boolean
+    Public Shared Function GetWindowRect(ByVal hwnd As IntPtr, ByRef lpRect As Rectangle) As Boolean
     End Function
 
     '指定されたウィンドウを作成したスレッドのIDを返します。
     <DllImport("user32.dll", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)>
-    Public Shared Function GetWindowThreadProcessId(ByVal hwnd As IntPtr, ByVal lpdwProcessId As UInt32) As UInt32
+    Public Shared Function GetWindowThreadProcessId(ByVal hwnd As IntPtr, ByRef lpdwProcessId As UInt32) As UInt32
     End Function
 
 End Class
