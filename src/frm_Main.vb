@@ -43,9 +43,13 @@ Public Class frm_Main
         dgv_ProcInfo.Rows.Clear()
 
         For Each myProc As Process In Process.GetProcesses()
-            If Not myArrange.fnc_Exclude_Process(myProc) Then
-                dgv_ProcInfo.Rows.Add(checkedIds.Contains(myProc.Id), myProc.Id, myProc.ProcessName, myProc.MainWindowTitle)
-            End If
+            Try
+                If Not myArrange.fnc_Exclude_Process(myProc) Then
+                    dgv_ProcInfo.Rows.Add(checkedIds.Contains(myProc.Id), myProc.Id, myProc.ProcessName, myProc.MainWindowTitle)
+                End If
+            Catch ex As InvalidOperationException
+                '一覧を作る間に終了したプロセスは載せない
+            End Try
         Next
 
     End Sub

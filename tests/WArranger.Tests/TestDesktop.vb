@@ -58,4 +58,36 @@ Public Module TestDesktop
         Return -1
     End Function
 
+    ''' <summary>
+    ''' Fills the main window's list with ticked rows of this test's own process id and sets a
+    ''' 1920x1080 screen with a 40 px taskbar.
+    ''' </summary>
+    Public Sub prc_Tick_Rows(count As Integer)
+        Main.dgv_ProcInfo.Rows.Clear()
+        For X = 1 To count
+            Main.dgv_ProcInfo.Rows.Add(True, Process.GetCurrentProcess().Id, "test", "test")
+        Next
+        Main.screenWidth = 1920
+        Main.screenHeight = 1080
+        Main.taskbarHeight = 40
+    End Sub
+
+    ''' <summary>
+    ''' On Mono every MainWindowHandle is 0, so the program's windows are the desktop's window 0.
+    ''' X, Y, Width and Height hold left, top, right and bottom.
+    ''' </summary>
+    Public Function fnc_Window_Rect() As Rectangle
+        Dim rect As Rectangle
+        Assert.True(WArranger.cls_Win32.GetWindowRect(IntPtr.Zero, rect))
+        Return rect
+    End Function
+
+    <Runtime.InteropServices.DllImport("user32.dll")>
+    Public Sub stub_SetKeyState(key As Integer, down As Boolean)
+    End Sub
+
+    <Runtime.InteropServices.DllImport("user32.dll")>
+    Public Sub stub_SetCursorPos(x As Integer, y As Integer)
+    End Sub
+
 End Module
