@@ -56,7 +56,7 @@ Partial Class frm_Wheel
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(238, 15)
         Me.Label3.TabIndex = 4
-        Me.Label3.Text = "水平（横）方向　：　左［Shiftl］+ ホイール"
+        Me.Label3.Text = "水平（横）方向　：　左［Shift］+ ホイール"
         '
         'Label4
         '

@@ -1,5 +1,6 @@
 Public Class frm_Wheel
     Private sizeVolume As Integer
+    Private target_h_wnd As IntPtr
     Dim Is_Error_Exist As Boolean
 
     Const VK_SHIFT As Long = &H10 'SHIFTキー 
@@ -58,19 +59,19 @@ Public Class frm_Wheel
         End If
 
 
-        ' One notch gives a Delta of 120, so a unit of 5 yields 600 per notch up and -600 per
-        ' notch down.
-        sizeVolume = e.Delta * Convert.ToInt32(nud_WheelUnit.Value) '１目盛りの移動量
+        ' One notch gives a Delta of 120 (WHEEL_DELTA), so a unit of 5 yields 5 per notch up and
+        ' -5 per notch down.
+        sizeVolume = e.Delta * Convert.ToInt32(nud_WheelUnit.Value) \ 120 '１目盛りの移動量
 
-        ' &HA0 is VK_LSHIFT. Only this branch looks up a target and resizes. The three key checks
-        ' are independent, so each held key shows its own message.
+        ' &HA0 is VK_LSHIFT. Each branch looks up the target and resizes it in its own direction.
+        ' The three key checks are independent, so each held key shows its own message.
         If cls_Win32.GetAsyncKeyState(&HA0) Then
             MessageBox.Show("左 Shift：水平方向の拡大・縮小：" + tmp_Direction)
 
             Call prc_Get_Target_PID()     '処理対象のプロセスID取得
 
             If Is_Error_Exist = False Then
-                Call prc_Change_Size()        'ウィンドウのサイズを変更する
+                Call prc_Change_Size(True, False)        'ウィンドウのサイズを変更する
 
             End If
 
@@ -78,10 +79,22 @@ Public Class frm_Wheel
 
         If cls_Win32.GetAsyncKeyState(&HA1) Then '右シフトキー 
             MessageBox.Show("右 Shift：垂直方向の拡大・縮小：" + tmp_Direction)
+
+            Call prc_Get_Target_PID()
+
+            If Is_Error_Exist = False Then
+                Call prc_Change_Size(False, True)
+            End If
         End If
 
         If cls_Win32.GetAsyncKeyState(&H12) Then 'ALTキー 
-            MessageBox.Show("Alt：両方（水平・水平）の拡大・縮小：" + tmp_Direction)
+            MessageBox.Show("Alt：両方（水平・垂直）の拡大・縮小：" + tmp_Direction)
+
+            Call prc_Get_Target_PID()
+
+            If Is_Error_Exist = False Then
+                Call prc_Change_Size(True, True)
+            End If
         End If
 
     End Sub
@@ -98,7 +111,7 @@ Public Class frm_Wheel
         End If
 
         'システム上で任意の座標に存在するウィンドウのハンドルを取得する
-        Dim target_h_wnd As IntPtr = cls_Win32.WindowFromPoint(mouse_Point)
+        target_h_wnd = cls_Win32.WindowFromPoint(mouse_Point)
 
         If target_h_wnd.ToInt32 <= 0 Then
             Is_Error_Exist = True
@@ -109,12 +122,30 @@ Public Class frm_Wheel
 
         target_PID = 999999
 
-        target_PID = cls_Win32.GetWindowThreadProcessId(target_h_wnd, target_PID)
+        cls_Win32.GetWindowThreadProcessId(target_h_wnd, target_PID)
 
         MessageBox.Show("マウスポインタのあるプロセスID=" + CStr(target_PID))
     End Sub
 
-    Private Sub prc_Change_Size()
+    ''' <summary>
+    ''' Resizes the window found by prc_Get_Target_PID in place by sizeVolume: its width, its
+    ''' height or both.
+    ''' </summary>
+    Private Sub prc_Change_Size(is_Horizontal As Boolean, is_Vertical As Boolean)
+
+        Dim target_Rect As Rectangle
+
+        If cls_Win32.GetWindowRect(target_h_wnd, target_Rect) = False Then Exit Sub
+
+        ' GetWindowRect fills X, Y, Width, Height with left, top, right, bottom.
+        Dim new_Width As Integer = target_Rect.Width - target_Rect.X
+        Dim new_Height As Integer = target_Rect.Height - target_Rect.Y
+
+        If is_Horizontal Then new_Width += sizeVolume
+        If is_Vertical Then new_Height += sizeVolume
+
+        cls_Win32.MoveWindow(target_h_wnd, target_Rect.X, target_Rect.Y, new_Width, new_Height, True)
+
     End Sub
 
 End Class
