@@ -71,36 +71,40 @@ Public Class cls_Arrange : Inherits frm_Main
 
             If frm_Main.dgv_ProcInfo(0, X).Value = True Then
 
-                ' Throws if the process has exited since the list was filled.
-                myProc = Process.GetProcessById(CInt(frm_Main.dgv_ProcInfo(1, X).Value))
+                ' A process that has exited since the list was filled is skipped.
+                Try
+                    myProc = Process.GetProcessById(CInt(frm_Main.dgv_ProcInfo(1, X).Value))
 
-                ' ShowWindowAsync returns without waiting, so the restore may still be pending
-                ' when the window is moved.
-                If IsIconic(myProc.MainWindowHandle) Then
-                    ShowWindowAsync(myProc.MainWindowHandle, SW_SHOWNORMAL)
-                End If
+                    ' ShowWindowAsync returns without waiting, so the restore may still be pending
+                    ' when the window is moved.
+                    If IsIconic(myProc.MainWindowHandle) Then
+                        ShowWindowAsync(myProc.MainWindowHandle, SW_SHOWNORMAL)
+                    End If
 
-                ' Rows skipped here do not advance myCnt, so the remaining windows keep unbroken
-                ' 40 px steps.
-                If myProc.Id = 0 Then Continue For
+                    ' Rows skipped here do not advance myCnt, so the remaining windows keep unbroken
+                    ' 40 px steps.
+                    If myProc.Id = 0 Then Continue For
 
-                If myProc.MainWindowTitle.Length = 0 Then Continue For
+                    If myProc.MainWindowTitle.Length = 0 Then Continue For
 
-                'ターゲットにフォーカスを与える
-                Debug.WriteLine("プロセス id=" & myProc.Id.ToString())
-                AppActivate(myProc.Id)
+                    'ターゲットにフォーカスを与える
+                    Debug.WriteLine("プロセス id=" & myProc.Id.ToString())
+                    AppActivate(myProc.Id)
 
-                ' Each cascaded window sits 40 px right of and below the one before. The third
-                ' (myCnt = 2) lands at 81, 81.
-                myX = (40 * myCnt) + 1
-                myY = (40 * myCnt) + 1
+                    ' Each cascaded window sits 40 px right of and below the one before. The third
+                    ' (myCnt = 2) lands at 81, 81.
+                    myX = (40 * myCnt) + 1
+                    myY = (40 * myCnt) + 1
 
-                MoveWindow(myProc.MainWindowHandle, myX, myY, myWidth, myHeight,
-                           True)
+                    MoveWindow(myProc.MainWindowHandle, myX, myY, myWidth, myHeight,
+                               True)
 
-                BringWindowToTop(myProc.MainWindowHandle)
+                    BringWindowToTop(myProc.MainWindowHandle)
 
-                myCnt += 1
+                    myCnt += 1
+                Catch ex As ArgumentException
+                Catch ex As InvalidOperationException
+                End Try
 
             End If
 
@@ -133,30 +137,35 @@ Public Class cls_Arrange : Inherits frm_Main
 
             If frm_Main.dgv_ProcInfo(0, X).Value = True Then
 
-                myProc = Process.GetProcessById(CInt(frm_Main.dgv_ProcInfo(1, X).Value))
+                ' A process that has exited since the list was filled is skipped.
+                Try
+                    myProc = Process.GetProcessById(CInt(frm_Main.dgv_ProcInfo(1, X).Value))
 
-                If IsIconic(myProc.MainWindowHandle) Then
-                    ShowWindowAsync(myProc.MainWindowHandle, SW_SHOWNORMAL)
-                End If
-
-                ' checkedCnt counts every ticked row, so a row skipped here still takes its share
-                ' of the width.
-                If myProc.Id <> 0 And myProc.ProcessName.Length > 0 Then
-
-                    AppActivate(myProc.Id)
-
-                    ' The first window stays at x = 1. Each later one starts where the previous
-                    ' one ends.
-                    If myCnt > 0 Then
-                        myX += myWidth
+                    If IsIconic(myProc.MainWindowHandle) Then
+                        ShowWindowAsync(myProc.MainWindowHandle, SW_SHOWNORMAL)
                     End If
 
-                    MoveWindow(myProc.MainWindowHandle, myX, myY, myWidth, myHeight,
-                               True)
+                    ' checkedCnt counts every ticked row, so a row skipped here still takes its share
+                    ' of the width.
+                    If myProc.Id <> 0 And myProc.ProcessName.Length > 0 Then
 
-                    myCnt += 1
+                        AppActivate(myProc.Id)
 
-                End If
+                        ' The first window stays at x = 1. Each later one starts where the previous
+                        ' one ends.
+                        If myCnt > 0 Then
+                            myX += myWidth
+                        End If
+
+                        MoveWindow(myProc.MainWindowHandle, myX, myY, myWidth, myHeight,
+                                   True)
+
+                        myCnt += 1
+
+                    End If
+                Catch ex As ArgumentException
+                Catch ex As InvalidOperationException
+                End Try
 
             End If
 
@@ -188,26 +197,31 @@ Public Class cls_Arrange : Inherits frm_Main
 
             If frm_Main.dgv_ProcInfo(0, X).Value = True Then
 
-                myProc = Process.GetProcessById(CInt(frm_Main.dgv_ProcInfo(1, X).Value))
+                ' A process that has exited since the list was filled is skipped.
+                Try
+                    myProc = Process.GetProcessById(CInt(frm_Main.dgv_ProcInfo(1, X).Value))
 
-                If IsIconic(myProc.MainWindowHandle) Then
-                    ShowWindowAsync(myProc.MainWindowHandle, SW_SHOWNORMAL)
-                End If
-
-                If myProc.Id <> 0 And myProc.ProcessName.Length > 0 Then
-
-                    AppActivate(myProc.Id)
-
-                    If myCnt > 0 Then
-                        myY += myHeight
+                    If IsIconic(myProc.MainWindowHandle) Then
+                        ShowWindowAsync(myProc.MainWindowHandle, SW_SHOWNORMAL)
                     End If
 
-                    MoveWindow(myProc.MainWindowHandle, myX, myY, myWidth, myHeight,
-                               True)
+                    If myProc.Id <> 0 And myProc.ProcessName.Length > 0 Then
 
-                    myCnt += 1
+                        AppActivate(myProc.Id)
 
-                End If
+                        If myCnt > 0 Then
+                            myY += myHeight
+                        End If
+
+                        MoveWindow(myProc.MainWindowHandle, myX, myY, myWidth, myHeight,
+                                   True)
+
+                        myCnt += 1
+
+                    End If
+                Catch ex As ArgumentException
+                Catch ex As InvalidOperationException
+                End Try
 
             End If
 
@@ -227,17 +241,22 @@ Public Class cls_Arrange : Inherits frm_Main
         '
         For Each myProc In Process.GetProcesses()
 
-            If fnc_Exclude_Process(myProc) Then
+            ' A process that exits during the loop is skipped.
+            Try
+                If fnc_Exclude_Process(myProc) Then
 
-            Else
+                Else
 
-                If Not IsIconic(myProc.MainWindowHandle) Then
-                    ShowWindowAsync(myProc.MainWindowHandle, SW_SHOWMINNOACTIVE)
-                    myProc.WaitForInputIdle()
-                    myCnt += 1
+                    If Not IsIconic(myProc.MainWindowHandle) Then
+                        ShowWindowAsync(myProc.MainWindowHandle, SW_SHOWMINNOACTIVE)
+                        ' A hung window gets one second, so it cannot freeze the tool.
+                        myProc.WaitForInputIdle(1000)
+                        myCnt += 1
+                    End If
+
                 End If
-
-            End If
+            Catch ex As InvalidOperationException
+            End Try
 
         Next
 
@@ -260,26 +279,31 @@ Public Class cls_Arrange : Inherits frm_Main
 
             If frm_Main.dgv_ProcInfo(0, X).Value = True Then
 
-                myProc = Process.GetProcessById(CInt(frm_Main.dgv_ProcInfo(1, X).Value))
+                ' A process that has exited since the list was filled is skipped.
+                Try
+                    myProc = Process.GetProcessById(CInt(frm_Main.dgv_ProcInfo(1, X).Value))
 
-                If myProc.Id <> 0 And myProc.ProcessName.Length > 0 Then
+                    If myProc.Id <> 0 And myProc.ProcessName.Length > 0 Then
 
-                    ' Shown normal without checking IsIconic, then waits for the process to go
-                    ' idle before moving.
-                    ShowWindowAsync(myProc.MainWindowHandle, SW_SHOWNORMAL)
-                    myProc.WaitForInputIdle()
+                        ' Shown normal without checking IsIconic, then waits up to one second for the
+                        ' process to go idle before moving, so a hung window cannot freeze the tool.
+                        ShowWindowAsync(myProc.MainWindowHandle, SW_SHOWNORMAL)
+                        myProc.WaitForInputIdle(1000)
 
-                    myX = (40 * myCnt) + 1
-                    myY = (40 * myCnt) + 1
+                        myX = (40 * myCnt) + 1
+                        myY = (40 * myCnt) + 1
 
-                    MoveWindow(myProc.MainWindowHandle, myX, myY, myWidth, myHeight,
-                               True)
+                        MoveWindow(myProc.MainWindowHandle, myX, myY, myWidth, myHeight,
+                                   True)
 
-                    BringWindowToTop(myProc.MainWindowHandle)
+                        BringWindowToTop(myProc.MainWindowHandle)
 
-                    myCnt += 1
+                        myCnt += 1
 
-                End If
+                    End If
+                Catch ex As ArgumentException
+                Catch ex As InvalidOperationException
+                End Try
 
             End If
 
@@ -321,24 +345,29 @@ Public Class cls_Arrange : Inherits frm_Main
 
             If frm_Main.dgv_ProcInfo(0, X).Value = True Then
 
-                myProc = Process.GetProcessById(CInt(frm_Main.dgv_ProcInfo(1, X).Value))
+                ' A process that has exited since the list was filled is skipped.
+                Try
+                    myProc = Process.GetProcessById(CInt(frm_Main.dgv_ProcInfo(1, X).Value))
 
-                If IsIconic(myProc.MainWindowHandle) Then
-                    ShowWindowAsync(myProc.MainWindowHandle, SW_SHOWNORMAL)
-                End If
+                    If IsIconic(myProc.MainWindowHandle) Then
+                        ShowWindowAsync(myProc.MainWindowHandle, SW_SHOWNORMAL)
+                    End If
 
-                If myProc.Id <> 0 And myProc.ProcessName.Length > 0 Then
+                    If myProc.Id <> 0 And myProc.ProcessName.Length > 0 Then
 
-                    AppActivate(myProc.Id)
+                        AppActivate(myProc.Id)
 
-                    MoveWindow(myProc.MainWindowHandle, myX, myY, myWidth, myHeight,
-                           True)
+                        MoveWindow(myProc.MainWindowHandle, myX, myY, myWidth, myHeight,
+                               True)
 
-                    BringWindowToTop(myProc.MainWindowHandle)
-                    ' Only the first usable ticked row is placed.
-                    Exit For
+                        BringWindowToTop(myProc.MainWindowHandle)
+                        ' Only the first usable ticked row is placed.
+                        Exit For
 
-                End If
+                    End If
+                Catch ex As ArgumentException
+                Catch ex As InvalidOperationException
+                End Try
 
             End If
 

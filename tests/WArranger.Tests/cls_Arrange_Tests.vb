@@ -52,6 +52,27 @@ Public Class cls_Arrange_Tests
     End Sub
 
     <Fact>
+    Public Sub A_ticked_process_that_has_ended_is_skipped()
+        WArranger.My.MySettingsProperty.Settings.CascadeWidth = 60
+        WArranger.My.MySettingsProperty.Settings.CascadeHeight = 40
+        Dim ended = Process.Start("true")
+        ended.WaitForExit()
+        ' The first row has ended; each rectangle is where the job puts the last window.
+        Dim rules = {(Main.btn_Cascade, 3, New Rectangle(41, 41, 41 + 1148, 41 + 412)),
+                     (Main.btn_Horizontal, 3, New Rectangle(637, 1, 637 + 636, 1 + 1059)),
+                     (Main.btn_Vertical, 3, New Rectangle(1, 353, 1 + 1916, 353 + 352)),
+                     (Main.btn_Restore_Minimized, 3, New Rectangle(41, 41, 41 + 1148, 41 + 412)),
+                     (Main.btn_TopMost, 1, New Rectangle(5, 6, 12, 14))}
+        For Each rule In rules
+            MoveWindow(IntPtr.Zero, 5, 6, 7, 8, True)
+            prc_Tick_Rows(rule.Item2)
+            Main.dgv_ProcInfo(1, 0).Value = ended.Id
+            rule.Item1.PerformClick()
+            Assert.Equal(rule.Item3, fnc_Window_Rect())
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Too_few_or_too_many_ticks_show_the_message_and_move_nothing()
         Dim rules = {(Main.btn_Cascade, 1, "窓ならべ"), (Main.btn_Horizontal, 1, "窓ならべ"), (Main.btn_Vertical, 0, "窓ならべ"),
                      (Main.btn_TopMost, 0, "ならべ替え"), (Main.btn_TopMost, 2, "ならべ替え")}
