@@ -43,7 +43,7 @@ Public Class cls_Win32
     '   窓操作系
 
     <DllImport("user32.dll", EntryPoint:="OpenIcon", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)>
-    Public Shared Function OpenIcon(ByVal hWnd As Boolean) As Boolean
+    Public Shared Function OpenIcon(ByVal hWnd As IntPtr) As Boolean
     End Function
 
     ''' <summary>
