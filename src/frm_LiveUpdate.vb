@@ -81,7 +81,7 @@ Public Class frm_LiveUpdate
     File.Delete(str_Install_Path + "\Version.txt")
 
     '　サーバーの方が数値が大きいならTrue
-    If str_Server_Version > str_PC_Version Then
+    If New Version(str_Server_Version.Trim()) > New Version(str_PC_Version) Then
       is_New_Version_Exist = True
     Else
       is_New_Version_Exist = False
@@ -203,7 +203,7 @@ Public Class frm_LiveUpdate
           End If
 
         Else ' もし再試行しないなら
-          is_Connected_Yes = True
+          is_Connected_Yes = False
           Exit Sub
         End If
       Loop

@@ -99,6 +99,8 @@ Public Class frm_Main
     Private Sub btn_LiveUpdate_Click(sender As Object, e As EventArgs) Handles btn_LiveUpdate.Click
         frm_LiveUpdate.str_PC_Version = My.Application.Info.Version.ToString
         frm_LiveUpdate.ShowDialog()
+        '閉じた画面の状態を次回に持ち越さない
+        frm_LiveUpdate.Dispose()
     End Sub
 
 End Class

@@ -42,21 +42,50 @@ Public Class frm_LiveUpdate_Tests
 
     <Fact>
     Public Sub An_equal_server_version_says_up_to_date_with_execute_disabled()
-        Dim form = fnc_Open("1.0.0.0")
-        Assert.False(form.btn_Execute_Update.Enabled)
-        Assert.StartsWith("最新版（Ver. 1.0.0.0）", form.lbl_msg.Text)
+        For Each serverVersion In {"1.0.0.0", "1.0.0.0" & vbCrLf}
+            Dim form = fnc_Open(serverVersion)
+            Assert.False(form.btn_Execute_Update.Enabled)
+            Assert.StartsWith("最新版（Ver. 1.0.0.0）", form.lbl_msg.Text)
+            form.Close()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Versions_are_compared_by_number_not_as_text()
+        IO.File.WriteAllText(IO.Path.Combine(download, "Version.txt"), "10.0.0.0")
+        Dim form As New WArranger.frm_LiveUpdate With {.str_PC_Version = "9.0.0.0"}
+        form.Show()
+        Assert.True(form.btn_Execute_Update.Enabled)
         form.Close()
     End Sub
 
     <Fact>
-    Public Sub With_the_server_stopped_No_ends_in_the_message_that_the_version_could_not_be_fetched()
+    Public Sub With_the_server_stopped_No_fetches_nothing()
         server.Kill()
         server.WaitForExit()
         Dim form As WArranger.frm_LiveUpdate = Nothing
-        Assert.Equal({"WULF2", "窓ならべ"}, fnc_Answer_MessageBoxes(Sub() form = fnc_Open("1.0.0.1")))
+        Assert.Equal({"WULF2"}, fnc_Answer_MessageBoxes(Sub() form = fnc_Open("1.0.0.1")))
         Assert.False(form.btn_Execute_Update.Enabled)
-        Assert.Equal("現在 ver. 1.0.0.0" & vbCr & "サーバー ver. 不明", form.lbl_Version.Text)
         form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Each_opening_from_the_main_window_checks_the_server_again()
+        IO.File.WriteAllText(IO.Path.Combine(download, "Version.txt"), "1.0.0.1")
+        Dim closer As New Timer With {.Interval = 300}
+        AddHandler closer.Tick,
+            Sub()
+                If Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType.Name = "MessageBoxForm") Then Exit Sub
+                For Each form In Application.OpenForms.OfType(Of WArranger.frm_LiveUpdate).ToList()
+                    form.Close()
+                Next
+            End Sub
+        closer.Start()
+        Main.btn_LiveUpdate.PerformClick()
+        server.Kill()
+        server.WaitForExit()
+        Assert.Equal({"WULF2"}, fnc_Answer_MessageBoxes(Sub() Main.btn_LiveUpdate.PerformClick()))
+        closer.Stop()
     End Sub
 
     <Fact>
