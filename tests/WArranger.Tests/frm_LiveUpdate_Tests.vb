@@ -25,9 +25,9 @@ Public Class frm_LiveUpdate_Tests
         IO.Directory.Delete(site, True)
     End Sub
 
-    Private Function fnc_Open(serverVersion As String) As WArranger.frm_LiveUpdate
+    Private Function fnc_Open(serverVersion As String, Optional pcVersion As String = "1.0.0.0") As WArranger.frm_LiveUpdate
         IO.File.WriteAllText(IO.Path.Combine(download, "Version.txt"), serverVersion)
-        Dim form As New WArranger.frm_LiveUpdate With {.str_PC_Version = "1.0.0.0"}
+        Dim form As New WArranger.frm_LiveUpdate With {.str_PC_Version = pcVersion}
         form.Show()
         Return form
     End Function
@@ -52,9 +52,7 @@ Public Class frm_LiveUpdate_Tests
 
     <Fact>
     Public Sub Versions_are_compared_by_number_not_as_text()
-        IO.File.WriteAllText(IO.Path.Combine(download, "Version.txt"), "10.0.0.0")
-        Dim form As New WArranger.frm_LiveUpdate With {.str_PC_Version = "9.0.0.0"}
-        form.Show()
+        Dim form = fnc_Open("10.0.0.0", "9.0.0.0")
         Assert.True(form.btn_Execute_Update.Enabled)
         form.Close()
     End Sub
