@@ -63,9 +63,9 @@ Public Class frm_Wheel
         ' -5 per notch down.
         sizeVolume = e.Delta * Convert.ToInt32(nud_WheelUnit.Value) \ 120 '１目盛りの移動量
 
-        ' &HA0 is VK_LSHIFT. Each branch looks up the target and resizes it in its own direction.
+        ' Each branch looks up the target and resizes it in its own direction.
         ' The three key checks are independent, so each held key shows its own message.
-        If cls_Win32.GetAsyncKeyState(&HA0) Then
+        If cls_Win32.GetAsyncKeyState(VK_LSHIFT) Then
             MessageBox.Show("左 Shift：水平方向の拡大・縮小：" + tmp_Direction)
 
             Call prc_Get_Target_PID()     '処理対象のプロセスID取得
@@ -77,7 +77,7 @@ Public Class frm_Wheel
 
         End If
 
-        If cls_Win32.GetAsyncKeyState(&HA1) Then '右シフトキー 
+        If cls_Win32.GetAsyncKeyState(VK_RSHIFT) Then '右シフトキー 
             MessageBox.Show("右 Shift：垂直方向の拡大・縮小：" + tmp_Direction)
 
             Call prc_Get_Target_PID()
@@ -87,7 +87,7 @@ Public Class frm_Wheel
             End If
         End If
 
-        If cls_Win32.GetAsyncKeyState(&H12) Then 'ALTキー 
+        If cls_Win32.GetAsyncKeyState(VK_MENU) Then 'ALTキー 
             MessageBox.Show("Alt：両方（水平・垂直）の拡大・縮小：" + tmp_Direction)
 
             Call prc_Get_Target_PID()
