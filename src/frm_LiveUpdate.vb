@@ -19,7 +19,7 @@ Public Class frm_LiveUpdate
   '----------------------------------------------------------------------
   '                       フォーム・ローディング
   '----------------------------------------------------------------------
-  Private Sub frm_Update_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+  Private Sub frm_LiveUpdate_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
     ' 接続チェック
     prc_Check_Connection()
 
@@ -163,7 +163,7 @@ Public Class frm_LiveUpdate
   '----------------------------------------------------------------------
   '                         【終了】ボタン・クリック
   '----------------------------------------------------------------------
-  Private Sub btn_Quit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Close.Click
+  Private Sub btn_Close_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Close.Click
     Close()
   End Sub
 
@@ -239,7 +239,7 @@ Public Class frm_LiveUpdate
   '----------------------------------------------------------------------
   '                        マウスが重なれば
   '----------------------------------------------------------------------
-  Private Sub btn_Run_Update_MouseEnter(ByVal sender As Object, _
+  Private Sub btn_Execute_Update_MouseEnter(ByVal sender As Object, _
    ByVal e As System.EventArgs) Handles btn_Execute_Update.MouseEnter
     btn_Execute_Update.BackColor = Color.Yellow
   End Sub
@@ -247,7 +247,7 @@ Public Class frm_LiveUpdate
   '----------------------------------------------------------------------
   '                       マウスが外れていれば
   '----------------------------------------------------------------------
-  Private Sub btn_Run_Update_MouseLeave(ByVal sender As Object, _
+  Private Sub btn_Execute_Update_MouseLeave(ByVal sender As Object, _
    ByVal e As System.EventArgs) Handles btn_Execute_Update.MouseLeave
     btn_Execute_Update.BackColor = Color.YellowGreen
   End Sub
