@@ -34,7 +34,7 @@ Public Class frm_LiveUpdate
         '　もし、新しいバージョンが存在すれば
       ElseIf is_New_Version_Exist = True Then
         lbl_msg.Text = "アップデートできます。" + vbCr + "［実行］ボタンをクリックしてください。"
-        lbl_Version.Text = "現在 ver. " + str_PC_Version + Chr(13) + "最新 ver. " + str_Server_Version
+        lbl_Version.Text = "現在 ver. " + str_PC_Version + vbCr + "最新 ver. " + str_Server_Version
         btn_Close.BackColor = Color.Gainsboro
 
         btn_Execute_Update.Enabled = True
@@ -68,7 +68,7 @@ Public Class frm_LiveUpdate
       is_Error_Exist = True
       MessageBox.Show("サーバーからバージョン情報を取得できませんでした。" + vbCr _
         + "青空ソフトにご連絡ください。", "窓ならべ")
-      lbl_Version.Text = "現在 ver. " + str_PC_Version + Chr(13) + "サーバー ver. 不明"
+      lbl_Version.Text = "現在 ver. " + str_PC_Version + vbCr + "サーバー ver. 不明"
       Exit Sub
     End Try
 
@@ -124,7 +124,7 @@ Public Class frm_LiveUpdate
       '　エラーがあれば
       is_Error_Exist = True
       MessageBox.Show("最新版をダウンロードできませんでした。" + vbCr + "青空ソフトにご連絡ください。", "窓ならべ")
-      lbl_Version.Text = "現在 ver. " + str_PC_Version + Chr(13) + "サーバー ver. 不明"
+      lbl_Version.Text = "現在 ver. " + str_PC_Version + vbCr + "サーバー ver. 不明"
       Exit Sub
     End Try
 
